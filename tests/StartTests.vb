@@ -3,11 +3,9 @@ Public Class StartTests
 
     <Fact>
     Public Sub StartListsGamesAndTheFirstGamesBackups()
-        MakeSaveFolder(Path.Combine(BackupsOf("Doom"), "01-01-2026 10-00-00"), "january")
-        MakeSaveFolder(Path.Combine(BackupsOf("Doom"), "02-01-2026 10-00-00"), "february")
-        Using form As Form1 = StartWithGames()
+        Using form As Form1 = StartWithBackups()
             Assert.Equal({"Doom", "Quake"}, Rows(form, "ListView1"))
-            Assert.Equal({"02-01-2026 10-00-00", "01-01-2026 10-00-00"}, Rows(form, "ListView2"))
+            Assert.Equal({February, January}, Rows(form, "ListView2"))
             Assert.Empty(Messages)
         End Using
     End Sub

@@ -14,6 +14,16 @@ Public MustInherit Class FormTest
         Return Start()
     End Function
 
+    Protected Const January As String = "01-01-2026 10-00-00"
+    Protected Const February As String = "02-01-2026 10-00-00"
+
+    ' As StartWithGames, with two backups of Doom whose game.sav hold "january" and "february".
+    Protected Function StartWithBackups() As Form1
+        MakeSaveFolder(Path.Combine(BackupsOf("Doom"), January), "january")
+        MakeSaveFolder(Path.Combine(BackupsOf("Doom"), February), "february")
+        Return StartWithGames()
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Clean()
     End Sub
