@@ -67,6 +67,8 @@ Public Class Form1
                             ListView1.Items.Add(DataString(0)).SubItems.Add(DataString(1))
                         End While
                         FileClose(1)
+                        ' Reloading the list drops its selection, so the game just backed up is selected again.
+                        ListView1.FindItemWithText(globalvar1).Selected = True
                         DirListBox1.Path = Application.StartupPath & "\backups\" & ListView1.SelectedItems.Item(0).Text & "\"
                         Me.ListView2.Items.Clear()
                         For ff As Long = 0 To DirListBox1.DirListCount - 1
@@ -220,6 +222,8 @@ Public Class Form1
             ListView1.Items.Add(DataString(0)).SubItems.Add(DataString(1))
         End While
         FileClose(1)
+        ' Reloading the list drops its selection, so the game just backed up is selected again.
+        ListView1.FindItemWithText(globalvar1).Selected = True
         DirListBox1.Path = Application.StartupPath & "\backups\" & ListView1.SelectedItems.Item(0).Text & "\"
         Me.ListView2.Items.Clear()
         For ff As Long = 0 To DirListBox1.DirListCount - 1

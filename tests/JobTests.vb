@@ -17,6 +17,7 @@ Public Class JobTests
             Assert.Equal("doom", File.ReadAllText(Path.Combine(backup, "game.sav")))
             Assert.Equal("slot", File.ReadAllText(Path.Combine(backup, "slot", "1.sav")))
             Assert.Equal({Path.GetFileName(backup)}, Rows(form, "ListView2"))
+            Assert.Equal("Doom", Find(Of ListView)(form, "ListView1").SelectedItems(0).Text)
         End Using
     End Sub
 
@@ -46,11 +47,13 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub CtrlRRestoresTheFirstListedBackupWithoutAsking()
-        Using form As Form1 = StartWithBackups()
+    Public Sub CtrlRAfterCtrlBPutsTheBackupBackWithoutAsking()
+        Using form As Form1 = StartWithGames()
             ClickRow(form, "ListView1", "Doom")
+            Hotkey(form, "hotkeyID")
+            File.WriteAllText(Path.Combine(Doom(), "game.sav"), "later")
             Hotkey(form, "hotkeyID2")
-            Assert.Equal("february", File.ReadAllText(Path.Combine(Doom(), "game.sav")))
+            Assert.Equal("doom", File.ReadAllText(Path.Combine(Doom(), "game.sav")))
             Assert.Empty(Messages)
         End Using
     End Sub
