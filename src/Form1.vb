@@ -85,10 +85,10 @@ Public Class Form1
         MyBase.WndProc(m)
 
     End Sub
-    Private Sub ListView1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.Click
+    Private Sub ListView1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.Click, ListView1.SelectedIndexChanged
         On Error Resume Next
-        ' The save path of the clicked game feeds the backup source. DirListBox1 then points at
-        ' that game's backup folder, which restore and delete read later.
+        ' The save path of the game clicked or chosen with the arrow keys feeds the backup source.
+        ' DirListBox1 then points at that game's backup folder, which restore and delete read later.
         globalvar = ListView1.SelectedItems.Item(0).SubItems(1).Text
         DirListBox1.Path = Application.StartupPath & "\backups\" & ListView1.SelectedItems.Item(0).Text & "\"
         Me.ListView2.Items.Clear()
@@ -237,6 +237,7 @@ Public Class Form1
             MsgBox("No Data!", MsgBoxStyle.Information)
             Exit Sub
         End If
+        If ListView1.SelectedItems.Count = 0 OrElse ListView2.SelectedItems.Count = 0 Then Exit Sub
         If MsgBox("Do you want to replace existing data " & Me.ListView2.SelectedItems.Item(0).Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, Me.Text) = MsgBoxResult.Yes Then
             If MsgBox("Clear all file(s) & folder(s) before restoring?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, Me.Text) = MsgBoxResult.Yes Then
                 ' Clearing deletes the whole live save folder first, so files not in the backup
@@ -275,6 +276,7 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click
+        If ListView1.SelectedItems.Count = 0 Then Exit Sub
         On Error Resume Next
         If MsgBox("Do you want to delete the data of " & Me.ListView1.SelectedItems.Item(0).Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
             ' data.txt is rebuilt by deleting it and appending one "name*path" line per remaining
@@ -285,7 +287,7 @@ Public Class Form1
             Microsoft.VisualBasic.FileIO.FileSystem.DeleteDirectory(Me.DirListBox1.Path, Microsoft.VisualBasic.FileIO.DeleteDirectoryOption.DeleteAllContents)
             ListView1.Items(ListView1.SelectedItems.Item(0).Index).Remove()
             FileOpen(1, Application.StartupPath & "\data.txt", OpenMode.Append)
-            For xxx As Integer = 0 To ListView1.Items.Count
+            For xxx As Integer = 0 To ListView1.Items.Count - 1
                 PrintLine(1, ListView1.Items.Item(xxx).Text & "*" & ListView1.Items.Item(xxx).SubItems(1).Text)
             Next xxx
             FileClose(1)

@@ -18,6 +18,12 @@ Public Class JobTests
             Assert.Equal("slot", File.ReadAllText(Path.Combine(backup, "slot", "1.sav")))
             Assert.Equal({Path.GetFileName(backup)}, Rows(form, "ListView2"))
             Assert.Equal("Doom", Find(Of ListView)(form, "ListView1").SelectedItems(0).Text)
+            ' Quake chosen with the arrow key, not clicked, is the game backed up.
+            ArrowDown(form, "ListView1")
+            Press(form, "ToolStripButton4")
+            backup = Directory.GetDirectories(BackupsOf("Quake")).Single()
+            Assert.Equal("quake", File.ReadAllText(Path.Combine(backup, "game.sav")))
+            Assert.Equal({Path.GetFileName(backup)}, Rows(form, "ListView2"))
         End Using
     End Sub
 
@@ -43,6 +49,22 @@ Public Class JobTests
             Press(form, "ToolStripButton9", Click("Yes"), Click(clearFirst))
             Assert.Equal("january", File.ReadAllText(Path.Combine(Doom(), "game.sav")))
             Assert.Equal(newerFileStays, File.Exists(Path.Combine(Doom(), "newer.sav")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RestoreWithNoGameOrNoBackupSelectedDoesNothing()
+        Using form As Form1 = StartWithBackups()
+            ' At start the first game's backups are listed, but no game is selected.
+            ClickRow(form, "ListView2", January)
+            Press(form, "ToolStripButton9")
+            ' A game is selected, and the backup row is selected and then cleared.
+            ClickRow(form, "ListView1", "Doom")
+            ClickRow(form, "ListView2", January)
+            Find(Of ListView)(form, "ListView2").SelectedItems.Clear()
+            Press(form, "ToolStripButton9")
+            Assert.Empty(Messages)
+            Assert.Equal("doom", File.ReadAllText(Path.Combine(Doom(), "game.sav")))
         End Using
     End Sub
 
@@ -76,6 +98,11 @@ Public Class JobTests
     <Fact>
     Public Sub DeleteGameRemovesItsLineAndBackups()
         Using form As Form1 = StartWithBackups()
+            ' Delete Game stays enabled when the game's row is cleared; with none selected it does nothing.
+            ClickRow(form, "ListView1", "Doom")
+            Find(Of ListView)(form, "ListView1").SelectedItems.Clear()
+            Press(form, "ToolStripButton7")
+            Assert.True(Directory.Exists(BackupsOf("Doom")))
             ClickRow(form, "ListView1", "Doom")
             Press(form, "ToolStripButton7", Click("Yes"))
             Assert.Equal({"Quake*" & Path.Combine(Saves, "quake")}, File.ReadAllLines(DataFile()))

@@ -92,6 +92,13 @@ Public Module Ui
         GetType(Control).GetMethod("OnClick", Hidden).Invoke(view, {EventArgs.Empty})
     End Sub
 
+    ' Presses the Down arrow key in the list (WM_KEYDOWN), which selects the next row and raises no Click.
+    Public Sub ArrowDown(ByVal form As Form1, ByVal list As String)
+        Dim view As ListView = Find(Of ListView)(form, list)
+        Dim message As Message = Message.Create(view.Handle, &H100, New IntPtr(Keys.Down), IntPtr.Zero)
+        view.PreProcessMessage(message)
+    End Sub
+
     ' Delivers WM_HOTKEY with the id that Form1_Load registered under the field hotkeyField, as Windows would.
     Public Sub Hotkey(ByVal form As Form1, ByVal hotkeyField As String, ByVal ParamArray steps() As Action(Of Form))
         Dim id As Integer = GetType(Form1).GetField(hotkeyField, Hidden).GetValue(form)
