@@ -5,6 +5,14 @@ Public Class JobTests
         Return Path.Combine(Saves, "doom")
     End Function
 
+    ' The game's only backup folder, checked to hold the given game.sav text and to be the one row under "Last Update".
+    Private Function OnlyBackupOf(ByVal form As Form1, ByVal game As String, ByVal text As String) As String
+        Dim backup As String = Directory.GetDirectories(BackupsOf(game)).Single()
+        Assert.Equal(text, File.ReadAllText(Path.Combine(backup, "game.sav")))
+        Assert.Equal({Path.GetFileName(backup)}, Rows(form, "ListView2"))
+        Return backup
+    End Function
+
     <Fact>
     Public Sub BackupNowCopiesTheClickedGamesSaveFolder()
         Using form As Form1 = StartWithGames()
@@ -13,17 +21,13 @@ Public Class JobTests
             Assert.False(Directory.Exists(BackupsOf("")))
             ClickRow(form, "ListView1", "Doom")
             Press(form, "ToolStripButton4")
-            Dim backup As String = Directory.GetDirectories(BackupsOf("Doom")).Single()
-            Assert.Equal("doom", File.ReadAllText(Path.Combine(backup, "game.sav")))
+            Dim backup As String = OnlyBackupOf(form, "Doom", "doom")
             Assert.Equal("slot", File.ReadAllText(Path.Combine(backup, "slot", "1.sav")))
-            Assert.Equal({Path.GetFileName(backup)}, Rows(form, "ListView2"))
             Assert.Equal("Doom", Find(Of ListView)(form, "ListView1").SelectedItems(0).Text)
             ' Quake chosen with the arrow key, not clicked, is the game backed up.
             ArrowDown(form, "ListView1")
             Press(form, "ToolStripButton4")
-            backup = Directory.GetDirectories(BackupsOf("Quake")).Single()
-            Assert.Equal("quake", File.ReadAllText(Path.Combine(backup, "game.sav")))
-            Assert.Equal({Path.GetFileName(backup)}, Rows(form, "ListView2"))
+            OnlyBackupOf(form, "Quake", "quake")
         End Using
     End Sub
 
@@ -32,9 +36,7 @@ Public Class JobTests
         Using form As Form1 = StartWithGames()
             ClickRow(form, "ListView1", "Quake")
             Hotkey(form, "hotkeyID")
-            Dim backup As String = Directory.GetDirectories(BackupsOf("Quake")).Single()
-            Assert.Equal("quake", File.ReadAllText(Path.Combine(backup, "game.sav")))
-            Assert.Equal({Path.GetFileName(backup)}, Rows(form, "ListView2"))
+            OnlyBackupOf(form, "Quake", "quake")
         End Using
     End Sub
 
