@@ -5,8 +5,8 @@ Public Class Form1
     Dim hotkeyID, hotkeyID2 As Integer
     Private Declare Function GlobalAddAtom Lib "kernel32.dll" Alias "GlobalAddAtomA" (ByVal lpString As String) As Int32
     Private Declare Function GlobalDeleteAtom Lib "kernel32.dll" (ByVal nAtom As Int32) As Int32
-    Public globalvar As String
-    Public globalvar1 As String
+    Public sourcePath As String
+    Public gameName As String
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
         Select Case m.Msg
             Case WM_HOTKEY
@@ -49,13 +49,13 @@ Public Class Form1
                         ' From here on, errors in this handler are ignored, including the call to
                         ' MyBase.WndProc.
                         On Error Resume Next
-                        If globalvar = "" Then
+                        If sourcePath = "" Then
                             MsgBox("Please select source first.", MsgBoxStyle.Information)
                             Exit Select
                         End If
                         ' Each backup goes to backups\<game name>\<timestamp>. Overwrite is on, so
                         ' two backups within the same second merge into one folder.
-                        FileIO.FileSystem.CopyDirectory(globalvar, Application.StartupPath & "\backups\" & globalvar1 & "\" & newdata, True)
+                        FileIO.FileSystem.CopyDirectory(sourcePath, Application.StartupPath & "\backups\" & gameName & "\" & newdata, True)
                         DirListBox1.Refresh()
                         Me.ListView1.Items.Clear()
                         FileOpen(1, Application.StartupPath & "\data.txt", OpenMode.Input)
@@ -68,7 +68,7 @@ Public Class Form1
                         End While
                         FileClose(1)
                         ' Reloading the list drops its selection, so the game just backed up is selected again.
-                        ListView1.FindItemWithText(globalvar1).Selected = True
+                        ListView1.FindItemWithText(gameName).Selected = True
                         DirListBox1.Path = Application.StartupPath & "\backups\" & ListView1.SelectedItems.Item(0).Text & "\"
                         Me.ListView2.Items.Clear()
                         For ff As Long = 0 To DirListBox1.DirListCount - 1
@@ -89,7 +89,7 @@ Public Class Form1
         On Error Resume Next
         ' The save path of the game clicked or chosen with the arrow keys feeds the backup source.
         ' DirListBox1 then points at that game's backup folder, which restore and delete read later.
-        globalvar = ListView1.SelectedItems.Item(0).SubItems(1).Text
+        sourcePath = ListView1.SelectedItems.Item(0).SubItems(1).Text
         DirListBox1.Path = Application.StartupPath & "\backups\" & ListView1.SelectedItems.Item(0).Text & "\"
         Me.ListView2.Items.Clear()
         For ff As Long = 0 To DirListBox1.DirListCount - 1
@@ -115,7 +115,7 @@ Public Class Form1
     Private Sub ListView1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
         On Error Resume Next
         ' The game name sets the folder under backups for the next backup.
-        globalvar1 = ListView1.SelectedItems.Item(0).Text
+        gameName = ListView1.SelectedItems.Item(0).Text
         ' A new game selection turns off backup delete and restore until ListView2 is refilled and
         ' changed, and turns on game delete.
         ToolStripButton6.Enabled = False
@@ -208,11 +208,11 @@ Public Class Form1
             newdata = newdata + char1
         Next
         On Error Resume Next
-        If globalvar = "" Then
+        If sourcePath = "" Then
             MsgBox("Please select source first.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        FileIO.FileSystem.CopyDirectory(globalvar, Application.StartupPath & "\backups\" & globalvar1 & "\" & newdata, True)
+        FileIO.FileSystem.CopyDirectory(sourcePath, Application.StartupPath & "\backups\" & gameName & "\" & newdata, True)
         DirListBox1.Refresh()
         Me.ListView1.Items.Clear()
         FileOpen(1, Application.StartupPath & "\data.txt", OpenMode.Input)
@@ -223,7 +223,7 @@ Public Class Form1
         End While
         FileClose(1)
         ' Reloading the list drops its selection, so the game just backed up is selected again.
-        ListView1.FindItemWithText(globalvar1).Selected = True
+        ListView1.FindItemWithText(gameName).Selected = True
         DirListBox1.Path = Application.StartupPath & "\backups\" & ListView1.SelectedItems.Item(0).Text & "\"
         Me.ListView2.Items.Clear()
         For ff As Long = 0 To DirListBox1.DirListCount - 1
