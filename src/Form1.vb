@@ -232,7 +232,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
+    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
         If ListView1.Items.Count = 0 Then
             MsgBox("No Data!", MsgBoxStyle.Information)
             Exit Sub
