@@ -124,9 +124,8 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Dim tmp As Integer
-        tmp = UnregisterHotKey(Me.Handle, hotkeyID)
-        tmp = UnregisterHotKey(Me.Handle, hotkeyID2)
+        UnregisterHotKey(Me.Handle, hotkeyID)
+        UnregisterHotKey(Me.Handle, hotkeyID2)
         GlobalDeleteAtom(hotkeyID)
         GlobalDeleteAtom(hotkeyID2)
         ' With no games left, data.txt is removed, so the next start shows the first-run message.
@@ -147,9 +146,8 @@ Public Class Form1
         ' Form1_FormClosing.
         hotkeyID = GlobalAddAtom("CONTROL+B")
         hotkeyID2 = GlobalAddAtom("CONTROL+R")
-        Dim ret As Int32
-        ret = RegisterHotKey(Me.Handle, hotkeyID, modKeys.CONTROL, Keys.B)
-        ret = RegisterHotKey(Me.Handle, hotkeyID2, modKeys.CONTROL, Keys.R)
+        RegisterHotKey(Me.Handle, hotkeyID, modKeys.CONTROL, Keys.B)
+        RegisterHotKey(Me.Handle, hotkeyID2, modKeys.CONTROL, Keys.R)
         ' Loading reuses the refresh handler to fill both lists from data.txt.
         ToolStripButton3_Click(sender, e)
         If ListView1.Items.Count = 0 Then Exit Sub
