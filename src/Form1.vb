@@ -71,9 +71,9 @@ Public Class Form1
                         ListView1.FindItemWithText(gameName).Selected = True
                         DirListBox1.Path = Application.StartupPath & "\backups\" & ListView1.SelectedItems.Item(0).Text & "\"
                         Me.ListView2.Items.Clear()
-                        For ff As Long = 0 To DirListBox1.DirListCount - 1
-                            ListView2.Items.Add(getdirname(DirListBox1.DirList(ff)))
-                        Next ff
+                        For Index As Long = 0 To DirListBox1.DirListCount - 1
+                            ListView2.Items.Add(getDirName(DirListBox1.DirList(Index)))
+                        Next Index
 
                 End Select
 
@@ -92,9 +92,9 @@ Public Class Form1
         sourcePath = ListView1.SelectedItems.Item(0).SubItems(1).Text
         DirListBox1.Path = Application.StartupPath & "\backups\" & ListView1.SelectedItems.Item(0).Text & "\"
         Me.ListView2.Items.Clear()
-        For ff As Long = 0 To DirListBox1.DirListCount - 1
-            ListView2.Items.Add(getDirName(DirListBox1.DirList(ff)))
-        Next ff
+        For Index As Long = 0 To DirListBox1.DirListCount - 1
+            ListView2.Items.Add(getDirName(DirListBox1.DirList(Index)))
+        Next Index
     End Sub
     Function getDirName(ByVal Path As String) As String
         On Error Resume Next
@@ -154,9 +154,9 @@ Public Class Form1
         Me.ListView2.Items.Clear()
         DirListBox1.Path = Application.StartupPath & "\backups\" & ListView1.Items.Item(0).Text & "\"
         Me.ListView2.Items.Clear()
-        For ff As Long = 0 To DirListBox1.DirListCount - 1
-            ListView2.Items.Add(getDirName(DirListBox1.DirList(ff)))
-        Next ff
+        For Index As Long = 0 To DirListBox1.DirListCount - 1
+            ListView2.Items.Add(getDirName(DirListBox1.DirList(Index)))
+        Next Index
     End Sub
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
@@ -178,9 +178,9 @@ Public Class Form1
         On Error Resume Next
         DirListBox1.Path = Application.StartupPath & "\backups\" & ListView1.Items.Item(0).Text & "\"
         DirListBox1.Refresh()
-        For ff As Long = 0 To DirListBox1.DirListCount - 1
-            ListView2.Items.Add(getDirName(DirListBox1.DirList(ff)))
-        Next ff
+        For Index As Long = 0 To DirListBox1.DirListCount - 1
+            ListView2.Items.Add(getDirName(DirListBox1.DirList(Index)))
+        Next Index
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
@@ -224,9 +224,9 @@ Public Class Form1
         ListView1.FindItemWithText(gameName).Selected = True
         DirListBox1.Path = Application.StartupPath & "\backups\" & ListView1.SelectedItems.Item(0).Text & "\"
         Me.ListView2.Items.Clear()
-        For ff As Long = 0 To DirListBox1.DirListCount - 1
-            ListView2.Items.Add(getDirName(DirListBox1.DirList(ff)))
-        Next ff
+        For Index As Long = 0 To DirListBox1.DirListCount - 1
+            ListView2.Items.Add(getDirName(DirListBox1.DirList(Index)))
+        Next Index
 
     End Sub
 
@@ -285,9 +285,9 @@ Public Class Form1
             Microsoft.VisualBasic.FileIO.FileSystem.DeleteDirectory(Me.DirListBox1.Path, Microsoft.VisualBasic.FileIO.DeleteDirectoryOption.DeleteAllContents)
             ListView1.Items(ListView1.SelectedItems.Item(0).Index).Remove()
             FileOpen(1, Application.StartupPath & "\data.txt", OpenMode.Append)
-            For xxx As Integer = 0 To ListView1.Items.Count - 1
-                PrintLine(1, ListView1.Items.Item(xxx).Text & "*" & ListView1.Items.Item(xxx).SubItems(1).Text)
-            Next xxx
+            For Index As Integer = 0 To ListView1.Items.Count - 1
+                PrintLine(1, ListView1.Items.Item(Index).Text & "*" & ListView1.Items.Item(Index).SubItems(1).Text)
+            Next Index
             FileClose(1)
             ToolStripButton3_Click(sender, e)
         End If
