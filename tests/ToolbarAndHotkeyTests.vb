@@ -1,4 +1,4 @@
-Public Class JobTests
+Public Class ToolbarAndHotkeyTests
     Inherits FormTest
 
     Private Function Doom() As String
